@@ -40,4 +40,28 @@ Public Class PageTests
         AssertReturnsTo("CompanyAwardsDictionarylist.aspx", [Get]("CompanyAwardsDictionarydelete.aspx?AwardsID=99&LanguageID=1"))
     End Sub
 
+    <Fact>
+    Public Sub ViewShowsTheRecordWithItsLinks()
+        Dim html As String = [Get]("Company_AboutDictionaryview.aspx?AboutID=1&LanguageID=1").Content.ReadAsStringAsync().Result
+        Assert.Contains("<div>We build bridges.</div>", html)
+        Assert.Contains("<div>2024/03/05</div>", html)
+        Assert.Contains("<div>2025/01/31</div>", html)
+        Assert.Contains("href=""Company_AboutDictionaryedit.aspx?AboutID=1&LanguageID=1""", html)
+        Assert.Contains("href=""Company_AboutDictionarydelete.aspx?AboutID=1&LanguageID=1""", html)
+        Assert.Contains("new ew_Form(""Company_AboutDictionary_view"")", html)
+    End Sub
+
+    <Fact>
+    Public Sub ViewOfAKeyThatMatchesNoRecordReturnsToTheList()
+        AssertReturnsTo("Company_AboutDictionarylist.aspx", [Get]("Company_AboutDictionaryview.aspx?AboutID=1&LanguageID=9"))
+    End Sub
+
+    <Fact>
+    Public Sub PrinterFriendlyViewLeavesOutTheLinks()
+        Dim html As String = [Get]("Company_AboutDictionaryview.aspx?AboutID=1&LanguageID=1&export=print").Content.ReadAsStringAsync().Result
+        Assert.Contains("<div>About us</div>", html)
+        Assert.DoesNotContain("href=", html)
+        Assert.DoesNotContain("ew_Form(""", html)
+    End Sub
+
 End Class
