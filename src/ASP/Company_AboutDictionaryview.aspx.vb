@@ -2,6 +2,7 @@ Namespace ASP
 <System.Runtime.CompilerServices.CompilerGlobalScope()>
 Public Class Company_AboutDictionaryview
     Inherits Global.Company_AboutDictionaryview
+    Implements SessionState.IRequiresSessionState
 
     Private Shared __initialized As Boolean
     Private Shared __fileDependencies As Object
