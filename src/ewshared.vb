@@ -75,7 +75,7 @@ End Module
 Public Module Security
 
     Private Function Allowed(action As String) As Boolean
-        Return Array.IndexOf(Convert.ToString(ConfigurationManager.AppSettings("AllowedActions")).ToLower().Split(","c), action) >= 0
+        Return Array.IndexOf(Convert.ToString(ConfigurationManager.AppSettings("AllowedActions")).Split(","c), action) >= 0
     End Function
 
     Public ReadOnly Property CanAdd As Boolean
@@ -170,7 +170,7 @@ Public Class cPage
     End Sub
 
     Public Sub Page_Terminate(url As String)
-        If url <> "" Then HttpContext.Current.Response.Redirect(url)
+        HttpContext.Current.Response.Redirect(url)
     End Sub
 
     Public Sub ShowPageHeader()

@@ -51,29 +51,11 @@ Public Class Company_AboutDictionaryview
             __w.Write(""">")
             __w.Write(Language.Phrase("BackToList"))
             __w.Write("</a>&nbsp;" & vbCrLf)
-            If Security.CanAdd Then
-                __w.Write(vbCrLf & "<a href=""")
-                __w.Write(Company_AboutDictionary_view.AddUrl)
-                __w.Write(""">")
-                __w.Write(Language.Phrase("ViewPageAddLink"))
-                __w.Write("</a>&nbsp;" & vbCrLf)
-            End If
+            If Security.CanAdd Then __RenderLink(__w, Company_AboutDictionary_view.AddUrl, "ViewPageAddLink")
             __w.Write(vbCrLf)
-            If Security.CanEdit Then
-                __w.Write(vbCrLf & "<a href=""")
-                __w.Write(Company_AboutDictionary_view.EditUrl)
-                __w.Write(""">")
-                __w.Write(Language.Phrase("ViewPageEditLink"))
-                __w.Write("</a>&nbsp;" & vbCrLf)
-            End If
+            If Security.CanEdit Then __RenderLink(__w, Company_AboutDictionary_view.EditUrl, "ViewPageEditLink")
             __w.Write(vbCrLf)
-            If Security.CanDelete Then
-                __w.Write(vbCrLf & "<a href=""")
-                __w.Write(Company_AboutDictionary_view.DeleteUrl)
-                __w.Write(""">")
-                __w.Write(Language.Phrase("ViewPageDeleteLink"))
-                __w.Write("</a>&nbsp;" & vbCrLf)
-            End If
+            If Security.CanDelete Then __RenderLink(__w, Company_AboutDictionary_view.DeleteUrl, "ViewPageDeleteLink")
             __w.Write(vbCrLf)
         End If
         __w.Write(vbCrLf & "</p>" & vbCrLf)
@@ -97,6 +79,14 @@ Public Class Company_AboutDictionaryview
             __w.Write(vbCrLf & "<script language=""JavaScript"" type=""text/javascript"">" & vbCrLf & "<!--" & vbCrLf & "// Write your table-specific startup script here" & vbCrLf & "// document.write(""page loaded"");" & vbCrLf & "//-->" & vbCrLf & "</script>" & vbCrLf)
         End If
         __w.Write(vbCrLf)
+    End Sub
+
+    Private Sub __RenderLink(__w As HtmlTextWriter, url As String, phraseId As String)
+        __w.Write(vbCrLf & "<a href=""")
+        __w.Write(url)
+        __w.Write(""">")
+        __w.Write(Language.Phrase(phraseId))
+        __w.Write("</a>&nbsp;" & vbCrLf)
     End Sub
 
     Private Sub __RenderField(__w As HtmlTextWriter, id As String, fld As cField)

@@ -42,7 +42,7 @@ Public Class cCompanyAwardsDictionary_delete
         If keys Is Nothing Then keys = {req.QueryString("AwardsID") & "," & req.QueryString("LanguageID")}
         For Each key As String In keys
             Dim parts As String() = key.Split(","c)
-            If parts.Length = 2 AndAlso parts(0) <> "" AndAlso parts(1) <> "" Then RecKeys.Add(parts)
+            If parts.Length = 2 Then RecKeys.Add(parts)
         Next
         If req.Form("a_delete") <> "D" OrElse RecKeys.Count = 0 Then Return
         Try
