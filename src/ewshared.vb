@@ -75,7 +75,7 @@ End Module
 Public Module Security
 
     Private Function Allowed(action As String) As Boolean
-        Return Array.IndexOf(Convert.ToString(ConfigurationManager.AppSettings("AllowedActions")).Split(","c), action) >= 0
+        Return Array.IndexOf(ConfigurationManager.AppSettings("AllowedActions").Split(","c), action) >= 0
     End Function
 
     Public ReadOnly Property CanAdd As Boolean
@@ -100,7 +100,7 @@ End Module
 
 Public Class cField
     Public FldName, FldCaption As String
-    Public DateFormat As String = ""
+    Public DateFormat As String
     Public Visible As Boolean = True
     Public CellAttributes, ViewAttributes As String
     Public CurrentValue As Object

@@ -54,7 +54,7 @@ Public Class cCompany_AboutDictionary_view
         Dim req As HttpRequest = HttpContext.Current.Request
         Dim rs As DbDataReader = ew_Execute("SELECT * FROM Company_AboutDictionary WHERE AboutID=@p0 AND LanguageID=@p1", {req.QueryString("AboutID"), req.QueryString("LanguageID")}).CreateDataReader()
         If Not rs.Read() Then Page_Terminate(ListUrl)
-        Table.Export = Convert.ToString(req.QueryString("export"))
+        Table.Export = req.QueryString("export")
         Dim key As String = "?AboutID=" & HttpUtility.UrlEncode(rs("AboutID").ToString()) & "&LanguageID=" & HttpUtility.UrlEncode(rs("LanguageID").ToString())
         EditUrl = "Company_AboutDictionaryedit.aspx" & key
         DeleteUrl = "Company_AboutDictionarydelete.aspx" & key
