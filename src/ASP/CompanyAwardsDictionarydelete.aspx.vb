@@ -12,10 +12,7 @@ Public Class CompanyAwardsDictionarydelete
     <DebuggerNonUserCode()>
     Public Sub New()
         Me.AppRelativeVirtualPath = "~/admin/CompanyAwardsDictionarydelete.aspx"
-        ' The shared flag builds the dependency list once for all instances; two concurrent first
-        ' requests may both build it, each with the same list.
         If Not __initialized Then
-            ' New String(5) gives six slots, indexes 0 to 5, one per file below.
             Dim dependencies As String() = New String(5) {}
             dependencies(0) = "~/admin/CompanyAwardsDictionarydelete.aspx"
             dependencies(1) = "~/admin/ewmenu.ascx"
@@ -40,8 +37,6 @@ Public Class CompanyAwardsDictionarydelete
         __w.Write(vbCrLf & "CompanyAwardsDictionary_delete.ValidateRequired = true; // uses JavaScript validation" & vbCrLf)
         __w.Write("//-->" & vbCrLf & "</script>" & vbCrLf)
         CompanyAwardsDictionary_delete.Recordset = CompanyAwardsDictionary_delete.LoadRecordset()
-        ' With no selected records the page returns to the list; the recordset may be Nothing
-        ' here, so it is only closed when it exists.
         If CompanyAwardsDictionary_delete.TotalRecs <= 0 Then ' No record found, exit
             If CompanyAwardsDictionary_delete.Recordset IsNot Nothing Then
                 CompanyAwardsDictionary_delete.Recordset.Close()
@@ -70,8 +65,6 @@ Public Class CompanyAwardsDictionarydelete
             ' value, so {"7","2"} posts "7,2"; a single key is posted as its string form.
             If IsArray(key) Then keyvalue = String.Join(",", CType(key, String())) Else keyvalue = Convert.ToString(key)
             __w.Write(vbCrLf & "<input type=""hidden"" name=""key_m"" id=""key_m"" value=""")
-            ' Keys are HTML-encoded so a quote or ampersand in a key cannot break the value
-            ' attribute.
             __w.Write(ew_HtmlEncode(keyvalue))
             __w.Write(""" />" & vbCrLf)
         Next
@@ -84,12 +77,9 @@ Public Class CompanyAwardsDictionarydelete
         __w.Write("</td>" & vbCrLf & vbTab & vbTab & "<td valign=""top"">")
         __w.Write(CompanyAwardsDictionary.Title.FldCaption)
         __w.Write("</td>" & vbCrLf & vbTab & "</tr>" & vbCrLf & vbTab & "</thead>" & vbCrLf & vbTab & "<tbody>" & vbCrLf)
-        ' RecCnt counts the rows written, starting from zero on every render.
         CompanyAwardsDictionary_delete.RecCnt = 0
         Do While CompanyAwardsDictionary_delete.Recordset.Read()
             CompanyAwardsDictionary_delete.RecCnt = CompanyAwardsDictionary_delete.RecCnt + 1
-            ' Attributes are reset and the view row type set before loading and rendering, so each
-            ' row shows only its own values and attributes.
             CompanyAwardsDictionary.ResetAttrs()
             CompanyAwardsDictionary.RowType = EW_ROWTYPE_VIEW ' Render as View
 
@@ -120,8 +110,6 @@ Public Class CompanyAwardsDictionarydelete
             __w.Write(CompanyAwardsDictionary.Title.ListViewValue)
             __w.Write("</div>" & vbCrLf & "</td>" & vbCrLf & vbTab & "</tr>" & vbCrLf)
         Loop
-        ' The recordset is closed and disposed once the last row is written, before the submit
-        ' button.
         CompanyAwardsDictionary_delete.Recordset.Close()
         CompanyAwardsDictionary_delete.Recordset.Dispose()
         __w.Write(vbCrLf & vbTab & "</tbody>" & vbCrLf & "</table>" & vbCrLf & "</div>" & vbCrLf & "</td></tr></table>" & vbCrLf & "<p />" & vbCrLf & "<input type=""submit"" name=""Action"" id=""Action"" value=""")
